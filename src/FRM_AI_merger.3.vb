@@ -1,0 +1,414 @@
+Imports System.IO
+Imports Ionic.Zip
+Partial Public Class FRM_AI_merger
+    Inherits System.Windows.Forms.Form
+
+    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
+        Dim msource_name As String
+        Dim user_response As MsgBoxResult = MsgBoxResult.Yes
+        msource_name = ""
+        If File.Exists(mapp_directory & "\" & Path.GetFileName(OpenFileDialog1.FileName)) Then
+            user_response = MsgBox(Path.GetFileName(OpenFileDialog1.FileName) & " already exist. Would you like to overwrite the file?", MsgBoxStyle.YesNo)
+        End If
+        If user_response = MsgBoxResult.Yes Then
+            FRM_progress.Show()
+            FRM_progress.ProgressBar1.Value = 0
+            FRM_progress.Label1.Text = "Importing \"
+            FRM_progress.Refresh()
+            msource_name = Replace(Path.GetFileName(OpenFileDialog1.FileName), ".zip", "")
+            ' Removes the folders left by an earlier import of the same name, so stale files
+            ' cannot mix with the new extraction.
+            If Directory.Exists(mapp_directory & "\" & (msource_name)) Then
+                Directory.Delete(mapp_directory & "\" & (msource_name), True)
+            End If
+            If Directory.Exists(mapp_directory & "\assets\" & (msource_name)) Then
+                Directory.Delete(mapp_directory & "\assets\" & (msource_name), True)
+            End If
+
+            FRM_progress.Label1.Text = "Unzipping /"
+            FRM_progress.ProgressBar1.Value = 2
+            FRM_progress.Refresh()
+            PROC_extract_zip(OpenFileDialog1.FileName, mapp_directory & "\" & (msource_name))
+
+            FRM_progress.Label1.Text = "Copying assets \"
+            FRM_progress.ProgressBar1.Value = 5
+            FRM_progress.Refresh()
+            If Directory.Exists(mapp_directory & "\" & (msource_name) & "\assets") Then
+                Directory.CreateDirectory(mapp_directory & "\assets\" & (msource_name))
+                FileIO.FileSystem.CopyDirectory(mapp_directory & "\" & (msource_name) & "\assets",
+                mapp_directory & "\assets\" & (msource_name), True)
+            End If
+
+            Dim mscreen_dir() As String = Directory.GetDirectories(mapp_directory & "\" & (msource_name) & "\src\appinventor")
+            Dim mfilename As String
+            Dim mscreen_name
+            Dim mblocks As String = ""
+            Dim mblock_file(2)
+            Dim mcode_file As String
+            Dim m_M_progress_step As Double
+            mcode_file = ""
+            ' Called before any screen is read, so nothing added later in this import is affected
+            ' by it.
+            PROC_delete_records(msource_name)
+            FRM_progress.ProgressBar1.Value = 10
+            ' Reading the .SCM .BKY .BLK files and storing the info into the DB
+            mscreen_dir = Directory.GetFiles(mscreen_dir(0) & "\" & (msource_name), "*.scm")
+            ' Three progress steps per screen (scm, blk, bky), truncated to a whole number. For
+            ' example, 4 screens give Int(100 / 12) = 8 per step and 24 per screen.
+            m_M_progress_step = Int(100 / ((UBound(mscreen_dir) + 1) * 3))
+            For Each mfilename In mscreen_dir
+                mscreen_name = Replace(Path.GetFileName(mfilename), ".scm", "")
+
+                mblocks = proc_read_scm_file(mfilename, msource_name, mscreen_name)
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+
+                ' A missing .blk or .bky file still produces a screen record, with empty text in
+                ' place of that file.
+                If File.Exists(Replace(mfilename, ".scm", ".blk")) Then
+                    mblock_file = proc_read_blk_file(Replace(mfilename, ".scm", ".blk"), msource_name, mscreen_name)
+                Else
+                    mblock_file(1) = ""
+                    mblock_file(2) = ""
+                End If
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+
+                If File.Exists(Replace(mfilename, ".scm", ".bky")) Then
+                    mcode_file = proc_read_bky_file(Replace(mfilename, ".scm", ".bky"), msource_name, mscreen_name)
+                Else
+                    mcode_file = ""
+                End If
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+
+                PROC_TBL_screen_code_Add_record(msource_name, mscreen_name, mblock_file(1), mblock_file(2), mblocks, mcode_file)
+            Next
+
+            FRM_progress.Hide()
+        End If
+
+        If Directory.Exists(mapp_directory & "\" & (msource_name)) Then
+            Directory.Delete(mapp_directory & "\" & (msource_name), True)
+        End If
+        PROC_refresh_TREEVIEW_imported_projects()
+    End Sub
+
+    ''' <summary>
+    ''' Extracts only entries whose resolved path stays inside the target folder. Entries that would
+    ''' land elsewhere, such as names containing "..", are skipped without any message.
+    ''' </summary>
+    Private Sub PROC_extract_zip(ByVal mzip_name As String, ByVal mtarget_dir As String)
+        Dim mbase_full As String = Path.GetFullPath(mtarget_dir)
+        ' The trailing separator makes the prefix test below match whole folder names, so a
+        ' sibling such as "proj2" does not pass as being inside "proj".
+        If Not mbase_full.EndsWith(Path.DirectorySeparatorChar.ToString()) Then
+            mbase_full = mbase_full & Path.DirectorySeparatorChar
+        End If
+        Using mzip As ZipFile = ZipFile.Read(mzip_name)
+            For Each mentry As ZipEntry In mzip
+                Dim mentry_full As String = Path.GetFullPath(Path.Combine(mbase_full, mentry.FileName))
+                If mentry_full.StartsWith(mbase_full, StringComparison.OrdinalIgnoreCase) Then
+                    mentry.Extract(mtarget_dir)
+                End If
+            Next
+        End Using
+    End Sub
+
+    Private Function proc_read_scm_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+        Dim minput_line As String = ""
+        Dim mrecord_blocks As String = ""
+        Dim mpos1 As Integer = 0
+        Dim mlen1 As Integer = 0
+        Dim mpos2 As Integer = 0
+        Dim mlen2 As Integer = 0
+        Dim mpos3 As Integer = 0
+        Dim mlen3 As Integer = 0
+        Dim mtext_len As Integer
+        Dim i_pos As Integer
+        Dim i_end As Integer = 0
+        Dim mis_SCM As Boolean = False
+        mtext_len = 0
+        ' File number 1 is shared by all three readers. Each one closes it before returning, so
+        ' they must not run nested.
+        FileOpen(1, mfilename, OpenMode.Input) ' Open file for input.
+        Do While Not EOF(1)
+            If FRM_progress.Label1.Text = "Processing SCM /" Then
+                FRM_progress.Label1.Text = "Processing SCM \"
+            Else
+                FRM_progress.Label1.Text = "Processing SCM /"
+            End If
+            FRM_progress.Refresh()
+            minput_line = LineInput(1) ' Read lines from file.
+            For i_pos = 1 To CInt(Len(minput_line))
+                ' Only the first "$Components":[ marker is used. mtext_len ends up at the position
+                ' of the "[", the 15th character of the marker.
+                If Mid(minput_line, i_pos, 15) = """$Components"":[" And mtext_len = 0 Then
+                    mis_SCM = True
+                    mtext_len = i_pos + 14
+                End If
+
+                If Mid(minput_line, i_pos, 5) = "$Name" Then
+                    ' Skipping 8 characters passes over $Name":" to the first character of the
+                    ' value, which is then read up to the next double quote. $Type uses the same
+                    ' offset, and Uuid uses 7.
+                    mpos1 = i_pos + 8
+                    mlen1 = 0
+
+                    i_end = mpos1
+                    Do While True
+                        If Mid(minput_line, i_end, 1) = """" Then
+                            mlen1 = i_end - mpos1
+                            Exit Do
+                        End If
+                        i_end = i_end + 1
+                    Loop
+                End If
+                If Mid(minput_line, i_pos, 5) = "$Type" Then
+                    mpos2 = i_pos + 8
+                    mlen2 = 0
+
+                    i_end = mpos2
+                    Do While True
+                        If Mid(minput_line, i_end, 1) = """" Then
+                            mlen2 = i_end - mpos2
+                            Exit Do
+                        End If
+                        i_end = i_end + 1
+                    Loop
+                End If
+                ' A component is recorded when its Uuid is met, using the $Name and $Type found
+                ' most recently. Those may come from an earlier component if this one lacks them.
+                If Mid(minput_line, i_pos, 4) = "Uuid" Then
+                    mpos3 = i_pos + 7
+                    mlen3 = 0
+
+                    i_end = mpos3
+                    Do While True
+                        If Mid(minput_line, i_end, 1) = """" Then
+                            mlen3 = i_end - mpos3
+                            Exit Do
+                        End If
+                        i_end = i_end + 1
+                    Loop
+
+                    PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name,
+                   Mid(minput_line, mpos3, mlen3), 0, Mid(minput_line, mpos1, mlen1),
+                    Mid(minput_line, mpos2, mlen2), 0)
+                End If
+            Next
+            If mtext_len > 0 Then
+                ' Drops everything up to the "[" and restarts the collected text, so only the
+                ' component list after the marker is returned.
+                minput_line = Replace(minput_line, Mid(minput_line, 1, mtext_len), "")
+                mtext_len = 0
+                mrecord_blocks = ""
+            End If
+            mrecord_blocks = mrecord_blocks & minput_line
+        Loop
+        ' A file without the marker returns an empty string. Otherwise the closing "]}}|#"
+        ' sequence is removed.
+        If mis_SCM = False Then
+            mrecord_blocks = ""
+        Else
+            mrecord_blocks = Replace(mrecord_blocks, "]}}|#", "")
+        End If
+        FileClose(1) ' Close file.
+        proc_read_scm_file = mrecord_blocks
+    End Function
+
+
+    Private Function proc_read_blk_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+
+        Dim mblock_file(2)
+        Dim mposition As Integer
+        Dim icat As String
+        Dim ilentgh As Integer
+        Dim idefine As String
+        Dim ipos_Start_id As Integer
+        Dim iname As String
+        Dim ipar_key As String
+        Dim ipos As Integer
+        Dim ipage_block As Boolean
+        Dim iYoungAndroidUuidMap As Boolean
+        ' Index 0 of the returned array is never used. Callers read indexes 1 and 2.
+        mblock_file(1) = ""
+        mblock_file(2) = ""
+
+        mposition = 0
+        icat = ""
+        ilentgh = 0
+        idefine = ""
+        ipos_Start_id = 0
+        iname = ""
+        ipar_key = ""
+        ipos = 0
+        ipage_block = False
+        iYoungAndroidUuidMap = False
+        FileOpen(1, mfilename, OpenMode.Input) ' Open file for input.
+
+        Do While Not EOF(1)
+            If FRM_progress.Label1.Text = "Processing BLK /" Then
+                FRM_progress.Label1.Text = "Processing BLK \"
+            Else
+                FRM_progress.Label1.Text = "Processing BLK /"
+            End If
+            FRM_progress.Refresh()
+
+            iname = LineInput(1) ' Read lines from file.
+
+            ' Closing tags are checked before the line is used and opening tags after it, so the
+            ' marker lines themselves are never copied.
+            If iname = "</PageBlocks>" Then
+                ipage_block = False
+            End If
+            If iname = "</YoungAndroidUuidMap>" Then
+                iYoungAndroidUuidMap = False
+            End If
+            If ipage_block = True Then
+
+                If Mid(iname, 1, Len("<Location>")) = "<Location>" Then
+                    ' Every block location is reset to X 10, Y 10, and collapsed flags are
+                    ' dropped, so merged blocks start expanded at a fixed spot.
+                    iname = "<Location><X>10</X><Y>10</Y></Location>"
+                    mblock_file(1) = mblock_file(1) & iname & Chr(13) & Chr(10)
+                ElseIf Mid(iname, 1, Len("<Collapsed/>")) = "<Collapsed/>" Then
+                    iname = ""
+                Else
+                    mblock_file(1) = mblock_file(1) & iname & Chr(13) & Chr(10)
+                    For ipos = 1 To Len(iname)
+
+                        If Mid(iname, ipos, 7) = "<Label>" Then
+                            mposition = ipos + 7
+                            ilentgh = 0
+                            ipos_start_id = mposition
+                            Do While True
+                                If Mid(iname, ipos_start_id, 1) = "<" Then
+                                    ilentgh = ipos_start_id - mposition
+                                    icat = Mid(iname, mposition, ilentgh)
+                                    Exit Do
+                                End If
+                                ipos_start_id = ipos_start_id + 1
+                            Loop
+                        End If
+
+                        If Mid(iname, ipos, 11) = "genus-name=" Then
+                            ' Skipping 12 characters passes over genus-name=" and the opening
+                            ' quote. Block id=" is skipped the same way with 10.
+                            mposition = ipos + 12
+                            ilentgh = 0
+                            ipos_start_id = mposition
+                            Do While True
+                                If Mid(iname, ipos_start_id, 1) = """" Then
+                                    ilentgh = ipos_start_id - mposition
+                                    idefine = Mid(iname, mposition, ilentgh)
+                                    Exit Do
+                                End If
+                                ipos_start_id = ipos_start_id + 1
+                            Loop
+                        End If
+
+                        If Mid(iname, ipos, 9) = "Block id=" Then
+                            mposition = ipos + 10
+                            ilentgh = 0
+                            ipos_start_id = mposition
+                            Do While True
+                                If Mid(iname, ipos_start_id, 1) = """" Then
+                                    ilentgh = ipos_start_id - mposition
+                                    ipar_key = Mid(iname, mposition, ilentgh)
+                                    Exit Do
+                                End If
+                                ipos_start_id = ipos_start_id + 1
+                            Loop
+                        End If
+
+                        ' A record is written only when a Label was found. It pairs that label
+                        ' with the genus and block id seen most recently, and then all three are
+                        ' cleared.
+                        If icat <> "" Then
+                            ' Feed the Table tbl_screen_compononents
+                            PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name, 0,
+                                ipar_key, icat, idefine, 0)
+                            icat = ""
+                            idefine = ""
+                            ipar_key = ""
+                        End If
+                    Next
+                End If
+            End If
+            If iYoungAndroidUuidMap = True Then
+                ' Map entries whose uuid is "0" are left out of the second returned text.
+                If Not iname.Contains("uuid=""0""") Then
+                    mblock_file(2) = mblock_file(2) & iname & Chr(13) & Chr(10)
+                End If
+            End If
+            If iname = "<PageBlocks>" Then
+                ipage_block = True
+            End If
+            If iname = "</Pages><YoungAndroidMaps><YoungAndroidUuidMap>" Then
+                iYoungAndroidUuidMap = True
+            End If
+        Loop
+        FileClose(1) ' Close file.
+
+        proc_read_blk_file = mblock_file
+    End Function
+
+
+    Private Function proc_read_bky_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+        Dim mcode_file As String = ""
+        Dim iinput_line As String = ""
+        ' Starts as True, so a NAME title met before any definition block is also recorded.
+        Dim icat_found As Boolean = True
+        Dim iname As String = ""
+        FileOpen(1, mfilename, OpenMode.Input) ' Open file for input.
+        Do While Not EOF(1)
+            If FRM_progress.Label1.Text = "Processing BKY /" Then
+                FRM_progress.Label1.Text = "Processing BKY \"
+            Else
+                FRM_progress.Label1.Text = "Processing BKY /"
+            End If
+            FRM_progress.Refresh()
+            iinput_line = LineInput(1) ' Read lines from file.
+            If iinput_line.Contains("<block type=") Then
+                Dim i As Integer = 0
+                ' Searches backwards for the last x=" on the line. If none is found, i ends at 0
+                ' and the line is kept as it is.
+                For i = Len(iinput_line) - 3 To 1 Step -1
+                    If Mid(iinput_line, i, 3) = "x=""" Then
+                        Exit For
+                    End If
+                Next
+
+                If i > 1 Then
+                    ' Everything from that x=" to the end of the line is replaced by x="10"
+                    ' y="10">, placing top-level blocks at a fixed position.
+                    iinput_line = Mid(iinput_line, 1, i - 1) + Replace("x='10' y='10'>", "'", Chr(34))
+                End If
+            End If
+            If iinput_line.Contains("<block type=""global_declaration") Or
+                iinput_line.Contains("<block type=""procedures_defnoreturn") Or
+                iinput_line.Contains("<block type=""procedures_defreturn") Then
+                icat_found = True
+            End If
+
+            If icat_found = True Then
+                If iinput_line.Contains("<title name=""NAME"">") Then
+                    iname = Trim(iinput_line)
+                    iname = Replace(iname, "<title name=""NAME"">", "")
+                    iname = Replace(iname, "</title>", "")
+
+                    ' Feed the Table tbl_screen_compononents
+
+                    PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name, 0, 0, iname, "", 1)
+
+                    icat_found = False
+                End If
+            End If
+            mcode_file = mcode_file & iinput_line & Chr(13) & Chr(10)
+        Loop
+        FileClose(1) ' Close file.
+        ' The xml wrapper is removed so the code can be placed inside another document.
+        mcode_file = Replace(mcode_file, "<xml>", "")
+        mcode_file = Replace(mcode_file, "</xml>", "")
+
+        proc_read_bky_file = mcode_file
+    End Function
+End Class
