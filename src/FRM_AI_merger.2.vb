@@ -273,13 +273,13 @@ Partial Public Class FRM_AI_merger
         Dim incrindex As Integer = 0
         Dim node_text = ""
         For Each cur_TreeNode As TreeNode In TREEVIEW_imported_projects.SelectedNode.Nodes
-            If cur_TreeNode.Text = "Screen1" Then
+            If cur_TreeNode.Tag = "Screen1" Then
                 incrindex = 1
             Else
                 mscreen_index += 1
                 incrindex = mscreen_index
             End If
-            TREEVIEW_NEW_project_screens.Nodes.Add(incrindex.ToString, cur_TreeNode.Text)
+            TREEVIEW_NEW_project_screens.Nodes.Add(incrindex.ToString, cur_TreeNode.Tag)
             ' The child reuses the parent's key. Its Tag holds "<project name>,<source screen
             ' Tag>".
             TREEVIEW_NEW_project_screens.Nodes.Item(incrindex.ToString).Nodes.Add(incrindex.ToString, "From - (" & TREEVIEW_imported_projects.SelectedNode.Text & ") " & cur_TreeNode.Text, 3, 3).Tag = TREEVIEW_imported_projects.SelectedNode.Text & "," & cur_TreeNode.Tag

@@ -83,10 +83,10 @@ Partial Public Class FRM_AI_merger
             Next
 
             FRM_progress.Hide()
-        End If
 
-        If Directory.Exists(mapp_directory & "\" & (msource_name)) Then
-            Directory.Delete(mapp_directory & "\" & (msource_name), True)
+            If Directory.Exists(mapp_directory & "\" & (msource_name)) Then
+                Directory.Delete(mapp_directory & "\" & (msource_name), True)
+            End If
         End If
         PROC_refresh_TREEVIEW_imported_projects()
     End Sub

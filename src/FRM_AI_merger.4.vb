@@ -128,8 +128,8 @@ Partial Public Class FRM_AI_merger
                             ' renumbered the same way as Block id, or the links between blocks
                             ' would point at ids that no longer exist.
                             Mblk_logic = Replace(Mblk_logic, "con-block-id=""" & MblockId & """", "con-block-id=""" & MNew_id & """")
-                            Mblk_logic = Replace(Mblk_logic, "<BeforeBlockId>" & MblockId, "<BeforeBlockId>" & MNew_id)
-                            Mblk_logic = Replace(Mblk_logic, "<AfterBlockId>" & MblockId, "<AfterBlockId>" & MNew_id)
+                            Mblk_logic = Replace(Mblk_logic, "<BeforeBlockId>" & MblockId & "<", "<BeforeBlockId>" & MNew_id & "<")
+                            Mblk_logic = Replace(Mblk_logic, "<AfterBlockId>" & MblockId & "<", "<AfterBlockId>" & MNew_id & "<")
                             'check to see if field is custome component AND a stub file needs to be created (constultcode\Krazy code blocks\StubVisitor.java), methods custom events and setters and getters
                             Dim mCheck_case As Boolean = False
 
@@ -247,8 +247,8 @@ Partial Public Class FRM_AI_merger
         If Directory.Exists(mapp_directory & "\new project") Then
             Directory.Delete(mapp_directory & "\new project", True)
         End If
-        ' /select opens Explorer with the new zip highlighted.
-        System.Diagnostics.Process.Start("explorer.exe", "/select," & mapp_directory & "\" & TEXTBOX_project_name.Text & ".zip")
+        ' /select opens Explorer with the new zip highlighted. The path is quoted, as it holds spaces.
+        System.Diagnostics.Process.Start("explorer.exe", "/select,""" & mapp_directory & "\" & TEXTBOX_project_name.Text & ".zip""")
 
 
     End Sub

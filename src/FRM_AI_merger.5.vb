@@ -277,7 +277,7 @@ Partial Public Class FRM_AI_merger
         System.Diagnostics.Process.Start("http://newblocks.appinventor.mit.edu/")
     End Sub
 
-    Private Sub BTN_screen_background_colour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_screen_background_colour1.Click, BTN_screen_background_colour2.Click, BTN_screen_background_colour6.Click, BTN_screen_background_colour10.Click, BTN_screen_background_colour11.Click, BTN_screen_background_colour12.Click, BTN_screen_background_colour9.Click, BTN_screen_background_colour7.Click, BTN_screen_background_colour4.Click, BTN_screen_background_colour5.Click, BTN_screen_background_colour3.Click, BTN_screen_background_colour8.Click
+    Private Sub BTN_screen_background_colour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_screen_background_colour1.Click, BTN_screen_background_colour2.Click, BTN_screen_background_colour6.Click, BTN_screen_background_colour10.Click, BTN_screen_background_colour11.Click, BTN_screen_background_colour12.Click, BTN_screen_background_colour9.Click, BTN_screen_background_colour7.Click, BTN_screen_background_colour4.Click, BTN_screen_background_colour5.Click, BTN_screen_background_colour3.Click, BTN_screen_background_colour8.Click, BTN_screen_background_colour13.Click, BTN_screen_background_colour14.Click
         ' The colour goes in the project node's Tag so that screen Tags, which hold the source
         ' reference, are not overwritten.
         If TREEVIEW_NEW_project_screens.SelectedNode.Level = 1 Then

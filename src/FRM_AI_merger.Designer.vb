@@ -149,6 +149,7 @@ Partial Class FRM_AI_merger
         Me.TEXTBOX_screen_name.AutoSize = False
         Me.TEXTBOX_screen_name.Name = "TEXTBOX_screen_name"
         Me.TEXTBOX_screen_name.Size = New System.Drawing.Size(100, 37)
+        Me.TEXTBOX_screen_name.Text = "Screen1"
         '
         'ToolStripButton1
         '

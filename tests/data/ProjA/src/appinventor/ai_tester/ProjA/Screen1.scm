@@ -1,0 +1,4 @@
+#|
+$JSON
+{"YaVersion":"71","Source":"Form","Properties":{"$Name":"Screen1","$Type":"Form","$Version":"10","Uuid":"0","Title":"Screen1","$Components":[{"$Name":"Button1","$Type":"Button","$Version":"5","Uuid":"-101","Text":"Go"},{"$Name":"Label1","$Type":"Label","$Version":"2","Uuid":"202","Text":"Hi"}]}}
+|#
