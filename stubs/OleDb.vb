@@ -55,7 +55,7 @@ Namespace Global.System.Data.OleDb
         ' fills the first @name in the SQL, the second the next one, and so on.
         Private Sub PROC_bind_by_position()
             Dim mnames As Text.RegularExpressions.MatchCollection = Text.RegularExpressions.Regex.Matches(mcommand.CommandText, "@\w+")
-            For i As Integer = 0 To Math.Min(mnames.Count, mcommand.Parameters.Count) - 1
+            For i As Integer = 0 To mcommand.Parameters.Count - 1
                 mcommand.Parameters(i).ParameterName = mnames(i).Value
             Next
         End Sub

@@ -107,4 +107,11 @@ Public Module SourceZips
         dialog.FileName = zipName
         CallProc(form, "OpenFileDialog1_FileOk", dialog, New System.ComponentModel.CancelEventArgs())
     End Sub
+
+    ' Imports a project and uses it as the new project's template, with the template button.
+    Public Sub ImportAsTemplate(ByVal form As Form, ByVal project As String)
+        Import(form, Make(project))
+        Imported(form).SelectedNode = Imported(form).Nodes(project)
+        Part(form, "BTN_use_source_as_project_template").PerformClick()
+    End Sub
 End Module

@@ -6,6 +6,7 @@ Public Class StartTests
         Using form As Form = MainWindow.Open()
             Assert.True(File.Exists(MainWindow.Database))
             Assert.Equal({"Screen1"}, Texts(NewScreens(form).Nodes))
+            Assert.Equal(4, DirectCast(Part(form, "ImageList1"), ImageList).Images.Count)
             Assert.Equal("(V Developing Alpha)", Part(form, "LBL_software_version").Text)
         End Using
     End Sub
