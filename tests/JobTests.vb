@@ -141,6 +141,7 @@ Public Class JobTests
     ' files. An explorer.exe on PATH records the file that the build asks it to select.
     Friend Shared Function BuildMerged(ByVal form As Form) As Dictionary(Of String, String)
         Directory.CreateDirectory(explorerFolder)
+        File.Delete(Path.Combine(explorerFolder, "selected"))
         File.WriteAllText(Path.Combine(explorerFolder, "explorer.exe"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$*"" | sed 's|^/select,||; s|\\|/|g' > """ & Path.Combine(explorerFolder, "selected") & """" & vbLf)
         Process.Start("chmod", "+x """ & Path.Combine(explorerFolder, "explorer.exe") & """").WaitForExit()
         Environment.SetEnvironmentVariable("PATH", explorerFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
