@@ -101,16 +101,6 @@ Public Class JobTests
         End Using
     End Sub
 
-    ' Mono's DoDragDrop waits for a real mouse, so the test records the source tree as ItemDrag
-    ' does, then raises DragOver on the target node and DragDrop, as the drag loop would.
-    Friend Shared Sub Drag(ByVal form As Form, ByVal node As TreeNode, ByVal target As TreeNode)
-        form.GetType().GetField("msource_treeview", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(form, node.TreeView.Name)
-        Dim point As Drawing.Point = target.TreeView.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + 2))
-        Dim args As New DragEventArgs(New DataObject(node), 0, point.X, point.Y, DragDropEffects.Link, DragDropEffects.Link)
-        CallProc(form, "TreeView1_DragOver", target.TreeView, args)
-        CallProc(form, "TreeView1_DragDrop", target.TreeView, args)
-    End Sub
-
     <Fact>
     Public Sub OrientationAndColourGoOnTheScreenOfASelectedSource()
         Using form As Form = MainWindow.Open()
@@ -130,46 +120,9 @@ Public Class JobTests
             Assert.Equal({"assets/a.txt", "assets/b.txt", "src/Screen1.bky", "src/Screen1.blk", "src/Screen1.scm", "src/Screen2.bky", "src/Screen2.blk", "src/Screen2.scm", "youngandroidproject/project.properties"}, zip.Keys.OrderBy(Function(k) k, StringComparer.Ordinal).ToArray())
             Assert.StartsWith("main = appinventor.Merged.Screen1" & vbCrLf & "Name = Merged", zip("youngandroidproject/project.properties"))
             Assert.Contains("""BackgroundColor"":""&HFFFFAFAF"",""ScreenOrientation"":""portrait"",", zip("src/Screen1.scm"))
-            Assert.Equal(Path.Combine(AppDirectory, "Merged.zip"), File.ReadAllText(Path.Combine(explorerFolder, "selected")).Trim())
+            Assert.Equal(Path.Combine(AppDirectory, "Merged.zip"), File.ReadAllText(Path.Combine(ExplorerFolder, "selected")).Trim())
         End Using
     End Sub
-
-    Private Shared ReadOnly explorerFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-
-    ' Imports ProjA and ProjB, takes ProjA as the template, drags ProjB's Screen1 onto Screen1,
-    ' makes Screen1 portrait and pink, names the project Merged and builds it. Returns the zip's
-    ' files. An explorer.exe on PATH records the file that the build asks it to select.
-    Friend Shared Function BuildMerged(ByVal form As Form) As Dictionary(Of String, String)
-        Directory.CreateDirectory(explorerFolder)
-        File.Delete(Path.Combine(explorerFolder, "selected"))
-        File.WriteAllText(Path.Combine(explorerFolder, "explorer.exe"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$*"" | sed 's|^/select,||; s|\\|/|g' > """ & Path.Combine(explorerFolder, "selected") & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(explorerFolder, "explorer.exe") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", explorerFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
-
-        SourceZips.Import(form, SourceZips.Make("ProjB"))
-        SourceZips.ImportAsTemplate(form, "ProjA")
-        Dim screens As TreeView = NewScreens(form)
-        Drag(form, Imported(form).Nodes("ProjB").Nodes(0), screens.Nodes(0))
-        screens.SelectedNode = screens.Nodes(0)
-        Part(form, "BTN_screen_orientation_portrait").PerformClick()
-        Part(form, "BTN_screen_background_colour13").PerformClick()
-        Part(form, "TEXTBOX_project_name").Text = "Merged"
-        Part(form, "BTN_build_project").PerformClick()
-        For i As Integer = 1 To 50
-            If File.Exists(Path.Combine(explorerFolder, "selected")) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-
-        Dim files As New Dictionary(Of String, String)
-        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Path.Combine(AppDirectory, "Merged.zip"))
-            For Each entry As Ionic.Zip.ZipEntry In zip.Where(Function(z) Not z.IsDirectory)
-                Using reader As New StreamReader(entry.OpenReader())
-                    files(entry.FileName) = reader.ReadToEnd()
-                End Using
-            Next
-        End Using
-        Return files
-    End Function
 
     <Fact>
     Public Sub PinkSetsTheSelectedScreensColour()

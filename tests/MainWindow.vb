@@ -86,6 +86,53 @@ Public Module MainWindow
             End Using
         End Using
     End Function
+
+    ' Mono's DoDragDrop waits for a real mouse, so the test records the source tree as ItemDrag
+    ' does, then raises DragOver on the target node and DragDrop, as the drag loop would.
+    Public Sub Drag(ByVal form As Form, ByVal node As TreeNode, ByVal target As TreeNode)
+        form.GetType().GetField("msource_treeview", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(form, node.TreeView.Name)
+        Dim point As Drawing.Point = target.TreeView.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + 2))
+        Dim args As New DragEventArgs(New DataObject(node), 0, point.X, point.Y, DragDropEffects.Link, DragDropEffects.Link)
+        CallProc(form, "TreeView1_DragOver", target.TreeView, args)
+        CallProc(form, "TreeView1_DragDrop", target.TreeView, args)
+    End Sub
+
+    Public ReadOnly ExplorerFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    ' Imports ProjA and ProjB, takes ProjA as the template, drags ProjB's Screen1 onto Screen1,
+    ' makes Screen1 portrait and pink, names the project Merged and builds it. Returns the zip's
+    ' files. An explorer.exe on PATH records the file that the build asks it to select.
+    Public Function BuildMerged(ByVal form As Form) As Dictionary(Of String, String)
+        Directory.CreateDirectory(ExplorerFolder)
+        File.Delete(Path.Combine(ExplorerFolder, "selected"))
+        File.WriteAllText(Path.Combine(ExplorerFolder, "explorer.exe"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$*"" | sed 's|^/select,||; s|\\|/|g' > """ & Path.Combine(ExplorerFolder, "selected") & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(ExplorerFolder, "explorer.exe") & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", ExplorerFolder & ":" & Environment.GetEnvironmentVariable("PATH"))
+
+        SourceZips.Import(form, SourceZips.Make("ProjB"))
+        SourceZips.ImportAsTemplate(form, "ProjA")
+        Dim screens As TreeView = NewScreens(form)
+        Drag(form, Imported(form).Nodes("ProjB").Nodes(0), screens.Nodes(0))
+        screens.SelectedNode = screens.Nodes(0)
+        Part(form, "BTN_screen_orientation_portrait").PerformClick()
+        Part(form, "BTN_screen_background_colour13").PerformClick()
+        Part(form, "TEXTBOX_project_name").Text = "Merged"
+        Part(form, "BTN_build_project").PerformClick()
+        For i As Integer = 1 To 50
+            If File.Exists(Path.Combine(ExplorerFolder, "selected")) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+
+        Dim files As New Dictionary(Of String, String)
+        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Path.Combine(AppDirectory, "Merged.zip"))
+            For Each entry As Ionic.Zip.ZipEntry In zip.Where(Function(z) Not z.IsDirectory)
+                Using reader As New StreamReader(entry.OpenReader())
+                    files(entry.FileName) = reader.ReadToEnd()
+                End Using
+            Next
+        End Using
+        Return files
+    End Function
 End Module
 
 Public Module SourceZips

@@ -55,7 +55,7 @@ Public Class RuleTests
     <Fact>
     Public Sub MergeRenamesAndRenumbersAlike()
         Using form As Form = MainWindow.Open()
-            Dim zip As Dictionary(Of String, String) = JobTests.BuildMerged(form)
+            Dim zip As Dictionary(Of String, String) = BuildMerged(form)
             ' Screen2 has one source: its names keep no prefix.
             Assert.Contains("""$Name"":""Image1""", zip("src/Screen2.scm"))
 
