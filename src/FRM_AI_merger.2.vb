@@ -78,8 +78,10 @@ Partial Public Class FRM_AI_merger
         If e.Node.Level = 0 Then
             ' The circle is the row height minus 4 across, filled with the node's BackColor. With
             ' a 20 px row, a 16 px circle is drawn and the text starts 20 px further right.
-            e.Graphics.FillEllipse(New SolidBrush(e.Node.BackColor), rect_x + 1, rect_y + 1, rect_height - 4, rect_height - 4)
-            e.Graphics.DrawEllipse(New Pen(Brushes.Black, 2), rect_x + 1, rect_y + 1, rect_height - 4, rect_height - 4)
+            Using mbrush As New SolidBrush(e.Node.BackColor), mpen As New Pen(Brushes.Black, 2)
+                e.Graphics.FillEllipse(mbrush, rect_x + 1, rect_y + 1, rect_height - 4, rect_height - 4)
+                e.Graphics.DrawEllipse(mpen, rect_x + 1, rect_y + 1, rect_height - 4, rect_height - 4)
+            End Using
             rect_x = rect_x + rect_height
         End If
         e.Graphics.DrawString(e.Node.Text, tree.Font, Brushes.Black, CSng(rect_x), CSng(rect_y))
@@ -116,11 +118,11 @@ Partial Public Class FRM_AI_merger
         TREEVIEW_NEW_project_screens.LabelEdit = False
         If e.Label Is Nothing Then
             e.CancelEdit = True
-        ElseIf e.Label = String.Empty Then
+        ElseIf Trim(e.Label) = String.Empty Then
             e.CancelEdit = True
         Else
             ' A first character that is not an ASCII letter survives the letter-stripping replace
-            ' and leaves length 1. An all-blank label trims to "" and passes this check.
+            ' and leaves length 1.
             If Len(Regex.Replace(Mid(Trim(e.Label), 1, 1), "[A-Za-z]", "")) = 1 Then
                 MsgBox("'" & Trim(e.Label) & "' is not a valid screen name." & vbCrLf & "The Screen name must start with a letter.", MsgBoxStyle.Exclamation, "Invalid Screen name")
             Else

@@ -63,6 +63,7 @@ Partial Public Class FRM_AI_merger
                 Mscm_components = ""
                 Mblk_logic = ""
                 Mblk_components = ""
+                Mbky_logic = ""
 
                 Try
                     con.Open()
@@ -83,6 +84,8 @@ Partial Public Class FRM_AI_merger
                         Mbky_logic = data_results.Item("bky_code_logic")
 
                     End If
+                    data_results.Close()
+                    con.Open()
                     com = New OleDbCommand("SELECT source_name, Source_Screen_Name, new_id, Uuid, block_id, Component_Name,Component_Type,bky_variable_name FROM TBL_screen_components WHERE source_name = @source_name AND Source_Screen_Name = @Source_Screen_Name ORDER BY source_name, Source_Screen_Name", con)
                     com.Parameters.AddWithValue("@source_name", delimiter(0))
                     com.Parameters.AddWithValue("@Source_Screen_Name", delimiter(1))
@@ -182,7 +185,7 @@ Partial Public Class FRM_AI_merger
                 Catch ex As Exception
                     ' After an error the source screen is still merged, using whatever code was
                     ' read before the failure.
-                    MsgBox("Error")
+                    MsgBox("Error: " & ex.Message)
                     If con.State = ConnectionState.Open Then
                         con.Close()
 
@@ -208,9 +211,9 @@ Partial Public Class FRM_AI_merger
                     Mbky_logic = Replace(Mbky_logic, "y=""10"">", "y=""" & 30 + (marr_count * 60) & """>")
                 End If
 
-                ' A comma goes in front of every part except the first, so the scm component lists
-                ' join into one JSON array for $Components.
-                Mfile_scm_components = Mfile_scm_components & IIf(Mfile_scm_components = "", "", ",") & Mscm_components
+                ' A comma goes in front of every part except the first and empty ones, so the scm
+                ' component lists join into one JSON array for $Components.
+                Mfile_scm_components = Mfile_scm_components & IIf(Mfile_scm_components = "" Or Mscm_components = "", "", ",") & Mscm_components
                 Mfile_blk_logic = Mfile_blk_logic & vbCrLf & vbCrLf & Mblk_logic & vbCrLf & vbCrLf
 
                 Mfile_blk_components = vbCrLf & vbCrLf & Mfile_blk_components & vbCrLf & vbCrLf & Mblk_components & vbCrLf & vbCrLf

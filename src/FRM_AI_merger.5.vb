@@ -80,7 +80,7 @@ Partial Public Class FRM_AI_merger
     End Sub
     ''' <summary>
     ''' This removes one project's rows from both tables. If the first delete fails, the second is
-    ''' skipped and no message is shown.
+    ''' skipped and the error is shown.
     ''' </summary>
     Private Sub PROC_delete_records(ByVal source_name)
         Try
@@ -95,6 +95,7 @@ Partial Public Class FRM_AI_merger
             com.ExecuteNonQuery()
             con.Close()
         Catch ex As Exception
+            MsgBox("MDB delete error: " & ex.Message)
             If (con.State = ConnectionState.Open) Then con.Close()
         End Try
     End Sub

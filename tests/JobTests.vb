@@ -121,6 +121,14 @@ Public Class JobTests
             Assert.StartsWith("main = appinventor.Merged.Screen1" & vbCrLf & "Name = Merged", zip("youngandroidproject/project.properties"))
             Assert.Contains("""BackgroundColor"":""&HFFFFAFAF"",""ScreenOrientation"":""portrait"",", zip("src/Screen1.scm"))
             Assert.Equal(Path.Combine(AppDirectory, "Merged.zip"), File.ReadAllText(Path.Combine(ExplorerFolder, "selected")).Trim())
+
+            ' ProjB's import is deleted: its screen adds no component and no copy of ProjA's blocks.
+            Imported(form).SelectedNode = Imported(form).Nodes("ProjB")
+            Part(form, "BTN_delete_import_node").PerformClick()
+            Part(form, "BTN_build_project").PerformClick()
+            zip = MergedZipFiles()
+            Assert.Contains("""Text"":""Hi""}]}}", zip("src/Screen1.scm"))
+            Assert.Single(Text.RegularExpressions.Regex.Matches(zip("src/Screen1.bky"), "instance_name=""NC1_Button1"""))
         End Using
     End Sub
 

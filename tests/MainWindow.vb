@@ -122,7 +122,11 @@ Public Module MainWindow
             If File.Exists(Path.Combine(ExplorerFolder, "selected")) Then Exit For
             Threading.Thread.Sleep(100)
         Next
+        Return MergedZipFiles()
+    End Function
 
+    ' The files of the built Merged.zip, by their names in it.
+    Public Function MergedZipFiles() As Dictionary(Of String, String)
         Dim files As New Dictionary(Of String, String)
         Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Path.Combine(AppDirectory, "Merged.zip"))
             For Each entry As Ionic.Zip.ZipEntry In zip.Where(Function(z) Not z.IsDirectory)
