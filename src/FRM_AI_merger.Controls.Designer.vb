@@ -14,7 +14,7 @@ Partial Class FRM_AI_merger
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents TEXTBOX_project_name As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents PictureBox2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BTN_apply_project_name As System.Windows.Forms.ToolStripButton
     Friend WithEvents BTN_add_new_screen As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BTN_build_project As System.Windows.Forms.ToolStripButton
@@ -31,7 +31,7 @@ Partial Class FRM_AI_merger
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BTN_screen_orientation_unspecified As System.Windows.Forms.ToolStripButton
     Friend WithEvents BTN_screen_orientation_portrait As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BTN_screen_orientation_lanscape As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BTN_screen_orientation_landscape As System.Windows.Forms.ToolStripButton
     Private WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Private WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents BTN_mit_app_inventor_link As System.Windows.Forms.Button
@@ -40,7 +40,7 @@ Partial Class FRM_AI_merger
     Private WithEvents TREEVIEW_imported_projects As System.Windows.Forms.TreeView
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents TEXTBOX_screen_name As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BTN_apply_screen_name As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton

@@ -16,11 +16,11 @@ Partial Class FRM_AI_merger
         Me.BTN_rename_screen = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
         Me.TEXTBOX_screen_name = New System.Windows.Forms.ToolStripTextBox()
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.BTN_apply_screen_name = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.BTN_screen_orientation_unspecified = New System.Windows.Forms.ToolStripButton()
         Me.BTN_screen_orientation_portrait = New System.Windows.Forms.ToolStripButton()
-        Me.BTN_screen_orientation_lanscape = New System.Windows.Forms.ToolStripButton()
+        Me.BTN_screen_orientation_landscape = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.BTN_screen_background_colour1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -45,7 +45,7 @@ Partial Class FRM_AI_merger
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.TEXTBOX_project_name = New System.Windows.Forms.ToolStripTextBox()
-        Me.PictureBox2 = New System.Windows.Forms.ToolStripButton()
+        Me.BTN_apply_project_name = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.BTN_build_project = New System.Windows.Forms.ToolStripButton()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -94,7 +94,7 @@ Partial Class FRM_AI_merger
         'ToolStrip2
         '
         Me.ToolStrip2.ImageScalingSize = New System.Drawing.Size(30, 30)
-        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BTN_delete_project_node, Me.BTN_add_new_screen, Me.ToolStripSeparator4, Me.BTN_rename_screen, Me.ToolStripLabel2, Me.TEXTBOX_screen_name, Me.ToolStripButton1, Me.ToolStripSeparator8, Me.BTN_screen_orientation_unspecified, Me.BTN_screen_orientation_portrait, Me.BTN_screen_orientation_lanscape, Me.ToolStripSeparator7, Me.ToolStripDropDownButton1})
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BTN_delete_project_node, Me.BTN_add_new_screen, Me.ToolStripSeparator4, Me.BTN_rename_screen, Me.ToolStripLabel2, Me.TEXTBOX_screen_name, Me.BTN_apply_screen_name, Me.ToolStripSeparator8, Me.BTN_screen_orientation_unspecified, Me.BTN_screen_orientation_portrait, Me.BTN_screen_orientation_landscape, Me.ToolStripSeparator7, Me.ToolStripDropDownButton1})
         Me.ToolStrip2.Location = New System.Drawing.Point(3, 17)
         Me.ToolStrip2.Name = "ToolStrip2"
         Me.ToolStrip2.Size = New System.Drawing.Size(513, 37)
@@ -151,14 +151,14 @@ Partial Class FRM_AI_merger
         Me.TEXTBOX_screen_name.Size = New System.Drawing.Size(100, 37)
         Me.TEXTBOX_screen_name.Text = "Screen1"
         '
-        'ToolStripButton1
+        'BTN_apply_screen_name
         '
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = My.Resources.Resources.tick_on
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(34, 34)
-        Me.ToolStripButton1.Text = "ToolStripButton1"
+        Me.BTN_apply_screen_name.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BTN_apply_screen_name.Image = My.Resources.Resources.tick_on
+        Me.BTN_apply_screen_name.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.BTN_apply_screen_name.Name = "BTN_apply_screen_name"
+        Me.BTN_apply_screen_name.Size = New System.Drawing.Size(34, 34)
+        Me.BTN_apply_screen_name.Text = "ToolStripButton1"
         '
         'ToolStripSeparator8
         '
@@ -187,16 +187,16 @@ Partial Class FRM_AI_merger
         Me.BTN_screen_orientation_portrait.Text = "ToolStripButton2"
         Me.BTN_screen_orientation_portrait.ToolTipText = "Screen orientation Portrait"
         '
-        'BTN_screen_orientation_lanscape
+        'BTN_screen_orientation_landscape
         '
-        Me.BTN_screen_orientation_lanscape.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.BTN_screen_orientation_lanscape.Image = My.Resources.Resources.screen_landscape
-        Me.BTN_screen_orientation_lanscape.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.BTN_screen_orientation_lanscape.Name = "BTN_screen_orientation_lanscape"
-        Me.BTN_screen_orientation_lanscape.Size = New System.Drawing.Size(34, 34)
-        Me.BTN_screen_orientation_lanscape.Tag = "2"
-        Me.BTN_screen_orientation_lanscape.Text = "ToolStripButton3"
-        Me.BTN_screen_orientation_lanscape.ToolTipText = "Screen orientation Landscape"
+        Me.BTN_screen_orientation_landscape.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BTN_screen_orientation_landscape.Image = My.Resources.Resources.screen_landscape
+        Me.BTN_screen_orientation_landscape.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.BTN_screen_orientation_landscape.Name = "BTN_screen_orientation_landscape"
+        Me.BTN_screen_orientation_landscape.Size = New System.Drawing.Size(34, 34)
+        Me.BTN_screen_orientation_landscape.Tag = "2"
+        Me.BTN_screen_orientation_landscape.Text = "ToolStripButton3"
+        Me.BTN_screen_orientation_landscape.ToolTipText = "Screen orientation Landscape"
         '
         'ToolStripSeparator7
         '
@@ -378,7 +378,7 @@ Partial Class FRM_AI_merger
         '
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(30, 30)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BTN_new_project, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.TEXTBOX_project_name, Me.PictureBox2, Me.ToolStripSeparator2, Me.BTN_build_project})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BTN_new_project, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.TEXTBOX_project_name, Me.BTN_apply_project_name, Me.ToolStripSeparator2, Me.BTN_build_project})
         Me.ToolStrip1.Location = New System.Drawing.Point(3, 17)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(360, 37)
@@ -413,15 +413,15 @@ Partial Class FRM_AI_merger
         Me.TEXTBOX_project_name.Text = "New_project"
         Me.TEXTBOX_project_name.ToolTipText = "Must start with a letter then (a-z A-Z 0-9 _)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
         '
-        'PictureBox2
+        'BTN_apply_project_name
         '
-        Me.PictureBox2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.PictureBox2.Image = My.Resources.Resources.tick_on
-        Me.PictureBox2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.PictureBox2.Name = "PictureBox2"
-        Me.PictureBox2.Size = New System.Drawing.Size(34, 34)
-        Me.PictureBox2.Text = "ToolStripButton5"
-        Me.PictureBox2.ToolTipText = "Apply project name"
+        Me.BTN_apply_project_name.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BTN_apply_project_name.Image = My.Resources.Resources.tick_on
+        Me.BTN_apply_project_name.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.BTN_apply_project_name.Name = "BTN_apply_project_name"
+        Me.BTN_apply_project_name.Size = New System.Drawing.Size(34, 34)
+        Me.BTN_apply_project_name.Text = "ToolStripButton5"
+        Me.BTN_apply_project_name.ToolTipText = "Apply project name"
         '
         'ToolStripSeparator2
         '

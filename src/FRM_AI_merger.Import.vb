@@ -59,13 +59,13 @@ Partial Public Class FRM_AI_merger
             For Each mfilename In mscreen_dir
                 mscreen_name = Replace(Path.GetFileName(mfilename), ".scm", "")
 
-                mblocks = proc_read_scm_file(mfilename, msource_name, mscreen_name)
+                mblocks = PROC_read_scm_file(mfilename, msource_name, mscreen_name)
                 FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
 
                 ' A missing .blk or .bky file still produces a screen record, with empty text in
                 ' place of that file.
                 If File.Exists(Replace(mfilename, ".scm", ".blk")) Then
-                    mblock_file = proc_read_blk_file(Replace(mfilename, ".scm", ".blk"), msource_name, mscreen_name)
+                    mblock_file = PROC_read_blk_file(Replace(mfilename, ".scm", ".blk"), msource_name, mscreen_name)
                 Else
                     mblock_file(1) = ""
                     mblock_file(2) = ""
@@ -73,7 +73,7 @@ Partial Public Class FRM_AI_merger
                 FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
 
                 If File.Exists(Replace(mfilename, ".scm", ".bky")) Then
-                    mcode_file = proc_read_bky_file(Replace(mfilename, ".scm", ".bky"), msource_name, mscreen_name)
+                    mcode_file = PROC_read_bky_file(Replace(mfilename, ".scm", ".bky"), msource_name, mscreen_name)
                 Else
                     mcode_file = ""
                 End If
@@ -112,7 +112,7 @@ Partial Public Class FRM_AI_merger
         End Using
     End Sub
 
-    Private Function proc_read_scm_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+    Private Function PROC_read_scm_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
         Dim minput_line As String = ""
         Dim mrecord_blocks As String = ""
         Dim mpos1 As Integer = 0
@@ -189,7 +189,7 @@ Partial Public Class FRM_AI_merger
                         i_end = i_end + 1
                     Loop
 
-                    PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name,
+                    PROC_TBL_screen_components_Add_record(msource_name, mscreen_name,
                    Mid(minput_line, mpos3, mlen3), 0, Mid(minput_line, mpos1, mlen1),
                     Mid(minput_line, mpos2, mlen2), 0)
                 End If
@@ -211,11 +211,11 @@ Partial Public Class FRM_AI_merger
             mrecord_blocks = Replace(mrecord_blocks, "]}}|#", "")
         End If
         FileClose(1) ' Close file.
-        proc_read_scm_file = mrecord_blocks
+        PROC_read_scm_file = mrecord_blocks
     End Function
 
 
-    Private Function proc_read_blk_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+    Private Function PROC_read_blk_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
 
         Dim mblock_file(2)
         Dim mposition As Integer
@@ -323,8 +323,8 @@ Partial Public Class FRM_AI_merger
                         ' with the genus and block id seen most recently, and then all three are
                         ' cleared.
                         If icat <> "" Then
-                            ' Feed the Table tbl_screen_compononents
-                            PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name, 0,
+                            ' Feed the Table TBL_screen_components
+                            PROC_TBL_screen_components_Add_record(msource_name, mscreen_name, 0,
                                 ipar_key, icat, idefine, 0)
                             icat = ""
                             idefine = ""
@@ -348,11 +348,11 @@ Partial Public Class FRM_AI_merger
         Loop
         FileClose(1) ' Close file.
 
-        proc_read_blk_file = mblock_file
+        PROC_read_blk_file = mblock_file
     End Function
 
 
-    Private Function proc_read_bky_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
+    Private Function PROC_read_bky_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
         Dim mcode_file As String = ""
         Dim iinput_line As String = ""
         ' Starts as True, so a NAME title met before any definition block is also recorded.
@@ -395,9 +395,9 @@ Partial Public Class FRM_AI_merger
                     iname = Replace(iname, "<title name=""NAME"">", "")
                     iname = Replace(iname, "</title>", "")
 
-                    ' Feed the Table tbl_screen_compononents
+                    ' Feed the Table TBL_screen_components
 
-                    PROC_TBL_screen_compononents_Add_record(msource_name, mscreen_name, 0, 0, iname, "", 1)
+                    PROC_TBL_screen_components_Add_record(msource_name, mscreen_name, 0, 0, iname, "", 1)
 
                     icat_found = False
                 End If
@@ -409,6 +409,6 @@ Partial Public Class FRM_AI_merger
         mcode_file = Replace(mcode_file, "<xml>", "")
         mcode_file = Replace(mcode_file, "</xml>", "")
 
-        proc_read_bky_file = mcode_file
+        PROC_read_bky_file = mcode_file
     End Function
 End Class

@@ -58,7 +58,7 @@ Partial Public Class FRM_AI_merger
             If (con.State = ConnectionState.Open) Then con.Close()
         End Try
     End Sub
-    Private Sub PROC_TBL_screen_compononents_Add_record(ByVal source_name, ByVal Source_Screen_Name, ByVal Uuid, ByVal block_id, ByVal Component_Name, ByVal Component_Type, ByVal bky_variable_name)
+    Private Sub PROC_TBL_screen_components_Add_record(ByVal source_name, ByVal Source_Screen_Name, ByVal Uuid, ByVal block_id, ByVal Component_Name, ByVal Component_Type, ByVal bky_variable_name)
         Try
             con.Open()
             com = New OleDbCommand("INSERT INTO TBL_screen_components(source_name, Source_Screen_Name, Uuid, block_id, Component_Name, Component_Type, bky_variable_name) VALUES (@source_name, @Source_Screen_Name, @Uuid, @block_id, @Component_Name, @Component_Type, @bky_variable_name)", con)
@@ -67,7 +67,7 @@ Partial Public Class FRM_AI_merger
             com.Parameters.AddWithValue("@source_name", source_name)
             com.Parameters.AddWithValue("@Source_Screen_Name", Source_Screen_Name)
             com.Parameters.AddWithValue("@Uuid", Uuid)
-            com.Parameters.AddWithValue("@scm_code", block_id)
+            com.Parameters.AddWithValue("@block_id", block_id)
             com.Parameters.AddWithValue("@Component_Name", Component_Name)
             com.Parameters.AddWithValue("@Component_Type", Component_Type)
             com.Parameters.AddWithValue("@bky_variable_name", bky_variable_name)
@@ -170,12 +170,12 @@ Partial Public Class FRM_AI_merger
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FRM_AI_merger_Load_expand_trees(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TREEVIEW_NEW_project_screens.ExpandAll()
         TREEVIEW_imported_projects.ExpandAll()
     End Sub
 
-    Public Sub TreeView1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles TREEVIEW_NEW_project_screens.ItemDrag, TREEVIEW_imported_projects.ItemDrag
+    Public Sub TREEVIEW_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles TREEVIEW_NEW_project_screens.ItemDrag, TREEVIEW_imported_projects.ItemDrag
 
         ' The source tree's name lets DragDrop choose between moving a screen and copying one in.
         msource_treeview = sender.name
@@ -184,7 +184,7 @@ Partial Public Class FRM_AI_merger
         If e.Item.level = 1 Then DoDragDrop(e.Item, DragDropEffects.Link)
     End Sub
 
-    Public Sub TreeView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragEnter, TREEVIEW_imported_projects.DragEnter
+    Public Sub TREEVIEW_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragEnter, TREEVIEW_imported_projects.DragEnter
         If e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True) Then
             e.Effect = DragDropEffects.Link
         Else
@@ -192,7 +192,7 @@ Partial Public Class FRM_AI_merger
         End If
     End Sub
 
-    Public Sub TreeView1_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragOver, TREEVIEW_imported_projects.DragOver
+    Public Sub TREEVIEW_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragOver, TREEVIEW_imported_projects.DragOver
 
         If Not e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True) Then
             Exit Sub
@@ -217,7 +217,7 @@ Partial Public Class FRM_AI_merger
         e.Effect = DragDropEffects.Link
     End Sub
 
-    Public Sub TreeView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragDrop
+    Public Sub TREEVIEW_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TREEVIEW_NEW_project_screens.DragDrop
 
         If Not e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True) Then
             Exit Sub
@@ -257,7 +257,7 @@ Partial Public Class FRM_AI_merger
         TREEVIEW_NEW_project_screens.Refresh()
     End Sub
 
-    Private Sub BTN_screen_orientation_lanscape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_screen_orientation_unspecified.Click, BTN_screen_orientation_portrait.Click, BTN_screen_orientation_lanscape.Click
+    Private Sub BTN_screen_orientation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_screen_orientation_unspecified.Click, BTN_screen_orientation_portrait.Click, BTN_screen_orientation_landscape.Click
         ' The button's Tag is used as the image index, and it always goes on the project node,
         ' even when a screen is selected.
         If TREEVIEW_NEW_project_screens.SelectedNode.Level = 1 Then

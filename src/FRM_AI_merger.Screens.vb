@@ -207,20 +207,20 @@ Partial Public Class FRM_AI_merger
 
     Private Sub TREEVIEW_NEW_project_screens_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TREEVIEW_NEW_project_screens.AfterSelect
         TEXTBOX_screen_name.Enabled = True
-        ToolStripButton1.Enabled = True
+        BTN_apply_screen_name.Enabled = True
         BTN_delete_project_node.Enabled = True
         ' Key "1" marks Screen1 (see PROC_start_New_AI_project and the template import). Screen1
         ' cannot be renamed or deleted, and its sub-nodes cannot rename it.
         If e.Node.Level = 0 And e.Node.Name = 1 Then
             TEXTBOX_screen_name.Enabled = False
-            ToolStripButton1.Enabled = False
+            BTN_apply_screen_name.Enabled = False
             BTN_delete_project_node.Enabled = False
         End If
         If e.Node.Level = 1 Then
             TEXTBOX_screen_name.Text = e.Node.Parent.Text
             If e.Node.Parent.Name = 1 Then
                 TEXTBOX_screen_name.Enabled = False
-                ToolStripButton1.Enabled = False
+                BTN_apply_screen_name.Enabled = False
             End If
         Else
             TEXTBOX_screen_name.Text = e.Node.Text
@@ -307,7 +307,7 @@ Partial Public Class FRM_AI_merger
 
     End Sub
 
-    Private Sub BTN_Import_source_zip_Click(sender As Object, e As EventArgs) Handles BTN_import_AI_source.Click
+    Private Sub BTN_import_AI_source_Click(sender As Object, e As EventArgs) Handles BTN_import_AI_source.Click
 
         OpenFileDialog1.Filter = "AI source file|*.zip"
         OpenFileDialog1.Title = "Import App Inventor source zip file"

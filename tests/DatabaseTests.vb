@@ -17,7 +17,7 @@ Public Class DatabaseTests
         Using form As Form = MainWindow.Open()
             For Each project As String In {"ProjX", "ProjY"}
                 CallProc(form, "PROC_TBL_screen_code_Add_record", project, "Screen1", "", "", "", "")
-                CallProc(form, "PROC_TBL_screen_compononents_Add_record", project, "Screen1", 7, 12, "Button1", "Button", 0)
+                CallProc(form, "PROC_TBL_screen_components_Add_record", project, "Screen1", 7, 12, "Button1", "Button", 0)
             Next
             CallProc(form, "PROC_delete_records", "ProjX")
             Assert.Equal({0L, 0L, 1L, 1L}, {RowCount("TBL_screen_code", "ProjX"), RowCount("TBL_screen_components", "ProjX"), RowCount("TBL_screen_code", "ProjY"), RowCount("TBL_screen_components", "ProjY")})

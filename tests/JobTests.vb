@@ -106,7 +106,7 @@ Public Class JobTests
         Using form As Form = MainWindow.Open()
             SourceZips.ImportAsTemplate(form, "ProjA")
             NewScreens(form).SelectedNode = NewScreens(form).Nodes(1).Nodes(0)
-            Part(form, "BTN_screen_orientation_lanscape").PerformClick()
+            Part(form, "BTN_screen_orientation_landscape").PerformClick()
             Part(form, "BTN_screen_background_colour7").PerformClick()
             Assert.Equal({2, 2}, {NewScreens(form).Nodes(1).ImageIndex, NewScreens(form).Nodes(1).SelectedImageIndex})
             Assert.Equal("&HFF0000FF", NewScreens(form).Nodes(1).Tag)

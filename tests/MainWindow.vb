@@ -93,8 +93,8 @@ Public Module MainWindow
         form.GetType().GetField("msource_treeview", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(form, node.TreeView.Name)
         Dim point As Drawing.Point = target.TreeView.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + 2))
         Dim args As New DragEventArgs(New DataObject(node), 0, point.X, point.Y, DragDropEffects.Link, DragDropEffects.Link)
-        CallProc(form, "TreeView1_DragOver", target.TreeView, args)
-        CallProc(form, "TreeView1_DragDrop", target.TreeView, args)
+        CallProc(form, "TREEVIEW_DragOver", target.TreeView, args)
+        CallProc(form, "TREEVIEW_DragDrop", target.TreeView, args)
     End Sub
 
     Public ReadOnly ExplorerFolder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())

@@ -6,17 +6,17 @@ Public Class RuleTests
     <Fact>
     Public Sub ScmReadingReturnsTheComponentListAndRecordsEachUuid()
         Using form As Form = MainWindow.Open()
-            Dim list As String = CallProc(form, "proc_read_scm_file", Path.Combine(screenFolder, "Screen1.scm"), "RuleX", "Screen1")
+            Dim list As String = CallProc(form, "PROC_read_scm_file", Path.Combine(screenFolder, "Screen1.scm"), "RuleX", "Screen1")
             Assert.Equal("{""$Name"":""Button1"",""$Type"":""Button"",""$Version"":""5"",""Uuid"":""-101"",""Text"":""Go""},{""$Name"":""Label1"",""$Type"":""Label"",""$Version"":""2"",""Uuid"":""202"",""Text"":""Hi""}", list)
             Assert.Equal({"0|0|Screen1|Form|0", "-101|0|Button1|Button|0", "202|0|Label1|Label|0"}, Components("RuleX"))
-            Assert.Equal("", CStr(CallProc(form, "proc_read_scm_file", Path.Combine(screenFolder, "Screen1.bky"), "RuleY", "Screen1")))
+            Assert.Equal("", CStr(CallProc(form, "PROC_read_scm_file", Path.Combine(screenFolder, "Screen1.bky"), "RuleY", "Screen1")))
         End Using
     End Sub
 
     <Fact>
     Public Sub BlkReadingResetsLocationsDropsCollapsedAndRecordsLabels()
         Using form As Form = MainWindow.Open()
-            Dim read As Object() = CallProc(form, "proc_read_blk_file", Path.Combine(screenFolder, "Screen1.blk"), "RuleX", "Screen1")
+            Dim read As Object() = CallProc(form, "PROC_read_blk_file", Path.Combine(screenFolder, "Screen1.blk"), "RuleX", "Screen1")
             Dim blocks As String = read(1), map As String = read(2)
             Assert.Equal(3, Regex.Matches(blocks, "<Location><X>10</X><Y>10</Y></Location>").Count)
             Assert.DoesNotContain("Collapsed", blocks)
@@ -29,7 +29,7 @@ Public Class RuleTests
     <Fact>
     Public Sub BkyReadingResetsTopBlocksRecordsGlobalNamesAndDropsTheWrapper()
         Using form As Form = MainWindow.Open()
-            Dim bky As String = CallProc(form, "proc_read_bky_file", Path.Combine(screenFolder, "Screen1.bky"), "RuleX", "Screen1")
+            Dim bky As String = CallProc(form, "PROC_read_bky_file", Path.Combine(screenFolder, "Screen1.bky"), "RuleX", "Screen1")
             Assert.Contains("<block type=""component_event"" x=""10"" y=""10"">", bky)
             Assert.Contains("<block type=""global_declaration"" inline=""false"" x=""10"" y=""10"">", bky)
             Assert.DoesNotContain("xml>", bky)
