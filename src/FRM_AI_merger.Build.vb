@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Data.Odbc
 Imports System.IO
 Imports Ionic.Zip
 
@@ -32,13 +31,11 @@ Partial Public Class FRM_AI_merger
         Dim Mfile_blk_logic As String = ""
         Dim Mfile_scm_components As String = ""
         Dim Mfile_blk_components As String = ""
-        Dim Mfile_bky_components As String = ""
         Dim Mfile_bky_logic As String = ""
 
         Dim Mblk_logic As String = ""
         Dim Mblk_components As String = ""
         Dim Mscm_components As String = ""
-        Dim Mbky_components As String = ""
         Dim Mbky_logic As String = ""
         'go through each source screen name in the treeview 
         For Each item As TreeNode In TREEVIEW_NEW_project_screens.Nodes
@@ -59,7 +56,7 @@ Partial Public Class FRM_AI_merger
                 Dim data_results As OleDbDataReader = Nothing
                 'check to see if scm/blk code available in database 
 
-                Dim delimiter() As String = Split(subitem.Tag, ",")
+                Dim msource_parts() As String = Split(subitem.Tag, ",")
                 Mscm_components = ""
                 Mblk_logic = ""
                 Mblk_components = ""
@@ -69,8 +66,8 @@ Partial Public Class FRM_AI_merger
                     con.Open()
 
                     com = New OleDbCommand("SELECT source_name, Source_Screen_Name,  blk_code_logic, blk_code_components, scm_code, bky_code_logic FROM TBL_screen_code WHERE source_name = @source_name AND Source_Screen_Name = @Source_Screen_Name ORDER BY source_name, Source_Screen_Name", con)
-                    com.Parameters.AddWithValue("@source_name", delimiter(0))
-                    com.Parameters.AddWithValue("@Source_Screen_Name", delimiter(1))
+                    com.Parameters.AddWithValue("@source_name", msource_parts(0))
+                    com.Parameters.AddWithValue("@Source_Screen_Name", msource_parts(1))
                     ' CloseConnection means closing this reader also closes con.
                     data_results = com.ExecuteReader(CommandBehavior.CloseConnection)
                     If data_results.HasRows Then
@@ -87,8 +84,8 @@ Partial Public Class FRM_AI_merger
                     data_results.Close()
                     con.Open()
                     com = New OleDbCommand("SELECT source_name, Source_Screen_Name, new_id, Uuid, block_id, Component_Name,Component_Type,bky_variable_name FROM TBL_screen_components WHERE source_name = @source_name AND Source_Screen_Name = @Source_Screen_Name ORDER BY source_name, Source_Screen_Name", con)
-                    com.Parameters.AddWithValue("@source_name", delimiter(0))
-                    com.Parameters.AddWithValue("@Source_Screen_Name", delimiter(1))
+                    com.Parameters.AddWithValue("@source_name", msource_parts(0))
+                    com.Parameters.AddWithValue("@Source_Screen_Name", msource_parts(1))
                     data_results = com.ExecuteReader(CommandBehavior.CloseConnection)
                     While data_results.Read()
 
@@ -194,7 +191,7 @@ Partial Public Class FRM_AI_merger
                 End Try
 
                 'replace label name with screen name 
-                Mblk_logic = Replace(Mblk_logic, delimiter(1), item.Text)
+                Mblk_logic = Replace(Mblk_logic, msource_parts(1), item.Text)
 
                 'reposition blocks if scm has more than one screen      
                 Mblk_logic = Replace(Mblk_logic, "<Location><X>10</X><Y>10</Y></Location>", "<Location><X>30</X><Y>" & 30 + (marr_count * 60) & "</Y></Location>")
@@ -221,10 +218,10 @@ Partial Public Class FRM_AI_merger
 
                 'find the folder with the name of screen_name in My documents\my app inventour project5\assets 
                 'If it exists then copy contents to new project
-                If Directory.Exists(mapp_directory & "\assets\" & delimiter(0)) Then
+                If Directory.Exists(mapp_directory & "\assets\" & msource_parts(0)) Then
                     ' Overwrite is on, so a later source with an asset of the same name replaces
                     ' the earlier file.
-                    FileIO.FileSystem.CopyDirectory(mapp_directory & "\assets\" & delimiter(0),
+                    FileIO.FileSystem.CopyDirectory(mapp_directory & "\assets\" & msource_parts(0),
                                                     mapp_directory & "\new project\assets", True)
 
                 End If

@@ -42,10 +42,10 @@ Partial Public Class FRM_AI_merger
             Dim mscreen_dir() As String = Directory.GetDirectories(mapp_directory & "\" & (msource_name) & "\src\appinventor")
             Dim mfilename As String
             Dim mscreen_name
-            Dim mblocks As String = ""
+            Dim mscm_code As String = ""
             Dim mblock_file(2)
             Dim mcode_file As String
-            Dim m_M_progress_step As Double
+            Dim mprogress_step As Double
             mcode_file = ""
             ' Called before any screen is read, so nothing added later in this import is affected
             ' by it.
@@ -55,12 +55,12 @@ Partial Public Class FRM_AI_merger
             mscreen_dir = Directory.GetFiles(mscreen_dir(0) & "\" & (msource_name), "*.scm")
             ' Three progress steps per screen (scm, blk, bky), truncated to a whole number. For
             ' example, 4 screens give Int(100 / 12) = 8 per step and 24 per screen.
-            m_M_progress_step = Int(100 / ((UBound(mscreen_dir) + 1) * 3))
+            mprogress_step = Int(100 / ((UBound(mscreen_dir) + 1) * 3))
             For Each mfilename In mscreen_dir
                 mscreen_name = Replace(Path.GetFileName(mfilename), ".scm", "")
 
-                mblocks = PROC_read_scm_file(mfilename, msource_name, mscreen_name)
-                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+                mscm_code = PROC_read_scm_file(mfilename, msource_name, mscreen_name)
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + mprogress_step
 
                 ' A missing .blk or .bky file still produces a screen record, with empty text in
                 ' place of that file.
@@ -70,16 +70,16 @@ Partial Public Class FRM_AI_merger
                     mblock_file(1) = ""
                     mblock_file(2) = ""
                 End If
-                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + mprogress_step
 
                 If File.Exists(Replace(mfilename, ".scm", ".bky")) Then
                     mcode_file = PROC_read_bky_file(Replace(mfilename, ".scm", ".bky"), msource_name, mscreen_name)
                 Else
                     mcode_file = ""
                 End If
-                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + m_M_progress_step
+                FRM_progress.ProgressBar1.Value = FRM_progress.ProgressBar1.Value + mprogress_step
 
-                PROC_TBL_screen_code_Add_record(msource_name, mscreen_name, mblock_file(1), mblock_file(2), mblocks, mcode_file)
+                PROC_TBL_screen_code_Add_record(msource_name, mscreen_name, mblock_file(1), mblock_file(2), mscm_code, mcode_file)
             Next
 
             FRM_progress.Hide()
@@ -115,12 +115,12 @@ Partial Public Class FRM_AI_merger
     Private Function PROC_read_scm_file(ByVal mfilename As String, ByVal msource_name As String, ByVal mscreen_name As String)
         Dim minput_line As String = ""
         Dim mrecord_blocks As String = ""
-        Dim mpos1 As Integer = 0
-        Dim mlen1 As Integer = 0
-        Dim mpos2 As Integer = 0
-        Dim mlen2 As Integer = 0
-        Dim mpos3 As Integer = 0
-        Dim mlen3 As Integer = 0
+        Dim mname_pos As Integer = 0
+        Dim mname_len As Integer = 0
+        Dim mtype_pos As Integer = 0
+        Dim mtype_len As Integer = 0
+        Dim muuid_pos As Integer = 0
+        Dim muuid_len As Integer = 0
         Dim mtext_len As Integer
         Dim i_pos As Integer
         Dim i_end As Integer = 0
@@ -137,7 +137,7 @@ Partial Public Class FRM_AI_merger
             End If
             FRM_progress.Refresh()
             minput_line = LineInput(1) ' Read lines from file.
-            For i_pos = 1 To CInt(Len(minput_line))
+            For i_pos = 1 To Len(minput_line)
                 ' Only the first "$Components":[ marker is used. mtext_len ends up at the position
                 ' of the "[", the 15th character of the marker.
                 If Mid(minput_line, i_pos, 15) = """$Components"":[" And mtext_len = 0 Then
@@ -149,26 +149,26 @@ Partial Public Class FRM_AI_merger
                     ' Skipping 8 characters passes over $Name":" to the first character of the
                     ' value, which is then read up to the next double quote. $Type uses the same
                     ' offset, and Uuid uses 7.
-                    mpos1 = i_pos + 8
-                    mlen1 = 0
+                    mname_pos = i_pos + 8
+                    mname_len = 0
 
-                    i_end = mpos1
+                    i_end = mname_pos
                     Do While True
                         If Mid(minput_line, i_end, 1) = """" Then
-                            mlen1 = i_end - mpos1
+                            mname_len = i_end - mname_pos
                             Exit Do
                         End If
                         i_end = i_end + 1
                     Loop
                 End If
                 If Mid(minput_line, i_pos, 5) = "$Type" Then
-                    mpos2 = i_pos + 8
-                    mlen2 = 0
+                    mtype_pos = i_pos + 8
+                    mtype_len = 0
 
-                    i_end = mpos2
+                    i_end = mtype_pos
                     Do While True
                         If Mid(minput_line, i_end, 1) = """" Then
-                            mlen2 = i_end - mpos2
+                            mtype_len = i_end - mtype_pos
                             Exit Do
                         End If
                         i_end = i_end + 1
@@ -177,21 +177,21 @@ Partial Public Class FRM_AI_merger
                 ' A component is recorded when its Uuid is met, using the $Name and $Type found
                 ' most recently. Those may come from an earlier component if this one lacks them.
                 If Mid(minput_line, i_pos, 4) = "Uuid" Then
-                    mpos3 = i_pos + 7
-                    mlen3 = 0
+                    muuid_pos = i_pos + 7
+                    muuid_len = 0
 
-                    i_end = mpos3
+                    i_end = muuid_pos
                     Do While True
                         If Mid(minput_line, i_end, 1) = """" Then
-                            mlen3 = i_end - mpos3
+                            muuid_len = i_end - muuid_pos
                             Exit Do
                         End If
                         i_end = i_end + 1
                     Loop
 
                     PROC_TBL_screen_components_Add_record(msource_name, mscreen_name,
-                   Mid(minput_line, mpos3, mlen3), 0, Mid(minput_line, mpos1, mlen1),
-                    Mid(minput_line, mpos2, mlen2), 0)
+                   Mid(minput_line, muuid_pos, muuid_len), 0, Mid(minput_line, mname_pos, mname_len),
+                    Mid(minput_line, mtype_pos, mtype_len), 0)
                 End If
             Next
             If mtext_len > 0 Then
@@ -219,12 +219,12 @@ Partial Public Class FRM_AI_merger
 
         Dim mblock_file(2)
         Dim mposition As Integer
-        Dim icat As String
-        Dim ilentgh As Integer
-        Dim idefine As String
-        Dim ipos_Start_id As Integer
-        Dim iname As String
-        Dim ipar_key As String
+        Dim ilabel As String
+        Dim ilength As Integer
+        Dim igenus_name As String
+        Dim i_end As Integer
+        Dim iinput_line As String
+        Dim iblock_id As String
         Dim ipos As Integer
         Dim ipage_block As Boolean
         Dim iYoungAndroidUuidMap As Boolean
@@ -233,12 +233,12 @@ Partial Public Class FRM_AI_merger
         mblock_file(2) = ""
 
         mposition = 0
-        icat = ""
-        ilentgh = 0
-        idefine = ""
-        ipos_Start_id = 0
-        iname = ""
-        ipar_key = ""
+        ilabel = ""
+        ilength = 0
+        igenus_name = ""
+        i_end = 0
+        iinput_line = ""
+        iblock_id = ""
         ipos = 0
         ipage_block = False
         iYoungAndroidUuidMap = False
@@ -252,97 +252,97 @@ Partial Public Class FRM_AI_merger
             End If
             FRM_progress.Refresh()
 
-            iname = LineInput(1) ' Read lines from file.
+            iinput_line = LineInput(1) ' Read lines from file.
 
             ' Closing tags are checked before the line is used and opening tags after it, so the
             ' marker lines themselves are never copied.
-            If iname = "</PageBlocks>" Then
+            If iinput_line = "</PageBlocks>" Then
                 ipage_block = False
             End If
-            If iname = "</YoungAndroidUuidMap>" Then
+            If iinput_line = "</YoungAndroidUuidMap>" Then
                 iYoungAndroidUuidMap = False
             End If
             If ipage_block = True Then
 
-                If Mid(iname, 1, Len("<Location>")) = "<Location>" Then
+                If Mid(iinput_line, 1, Len("<Location>")) = "<Location>" Then
                     ' Every block location is reset to X 10, Y 10, and collapsed flags are
                     ' dropped, so merged blocks start expanded at a fixed spot.
-                    iname = "<Location><X>10</X><Y>10</Y></Location>"
-                    mblock_file(1) = mblock_file(1) & iname & Chr(13) & Chr(10)
-                ElseIf Mid(iname, 1, Len("<Collapsed/>")) = "<Collapsed/>" Then
-                    iname = ""
+                    iinput_line = "<Location><X>10</X><Y>10</Y></Location>"
+                    mblock_file(1) = mblock_file(1) & iinput_line & vbCrLf
+                ElseIf Mid(iinput_line, 1, Len("<Collapsed/>")) = "<Collapsed/>" Then
+                    iinput_line = ""
                 Else
-                    mblock_file(1) = mblock_file(1) & iname & Chr(13) & Chr(10)
-                    For ipos = 1 To Len(iname)
+                    mblock_file(1) = mblock_file(1) & iinput_line & vbCrLf
+                    For ipos = 1 To Len(iinput_line)
 
-                        If Mid(iname, ipos, 7) = "<Label>" Then
+                        If Mid(iinput_line, ipos, 7) = "<Label>" Then
                             mposition = ipos + 7
-                            ilentgh = 0
-                            ipos_start_id = mposition
+                            ilength = 0
+                            i_end = mposition
                             Do While True
-                                If Mid(iname, ipos_start_id, 1) = "<" Then
-                                    ilentgh = ipos_start_id - mposition
-                                    icat = Mid(iname, mposition, ilentgh)
+                                If Mid(iinput_line, i_end, 1) = "<" Then
+                                    ilength = i_end - mposition
+                                    ilabel = Mid(iinput_line, mposition, ilength)
                                     Exit Do
                                 End If
-                                ipos_start_id = ipos_start_id + 1
+                                i_end = i_end + 1
                             Loop
                         End If
 
-                        If Mid(iname, ipos, 11) = "genus-name=" Then
+                        If Mid(iinput_line, ipos, 11) = "genus-name=" Then
                             ' Skipping 12 characters passes over genus-name=" and the opening
                             ' quote. Block id=" is skipped the same way with 10.
                             mposition = ipos + 12
-                            ilentgh = 0
-                            ipos_start_id = mposition
+                            ilength = 0
+                            i_end = mposition
                             Do While True
-                                If Mid(iname, ipos_start_id, 1) = """" Then
-                                    ilentgh = ipos_start_id - mposition
-                                    idefine = Mid(iname, mposition, ilentgh)
+                                If Mid(iinput_line, i_end, 1) = """" Then
+                                    ilength = i_end - mposition
+                                    igenus_name = Mid(iinput_line, mposition, ilength)
                                     Exit Do
                                 End If
-                                ipos_start_id = ipos_start_id + 1
+                                i_end = i_end + 1
                             Loop
                         End If
 
-                        If Mid(iname, ipos, 9) = "Block id=" Then
+                        If Mid(iinput_line, ipos, 9) = "Block id=" Then
                             mposition = ipos + 10
-                            ilentgh = 0
-                            ipos_start_id = mposition
+                            ilength = 0
+                            i_end = mposition
                             Do While True
-                                If Mid(iname, ipos_start_id, 1) = """" Then
-                                    ilentgh = ipos_start_id - mposition
-                                    ipar_key = Mid(iname, mposition, ilentgh)
+                                If Mid(iinput_line, i_end, 1) = """" Then
+                                    ilength = i_end - mposition
+                                    iblock_id = Mid(iinput_line, mposition, ilength)
                                     Exit Do
                                 End If
-                                ipos_start_id = ipos_start_id + 1
+                                i_end = i_end + 1
                             Loop
                         End If
 
                         ' A record is written only when a Label was found. It pairs that label
                         ' with the genus and block id seen most recently, and then all three are
                         ' cleared.
-                        If icat <> "" Then
+                        If ilabel <> "" Then
                             ' Feed the Table TBL_screen_components
                             PROC_TBL_screen_components_Add_record(msource_name, mscreen_name, 0,
-                                ipar_key, icat, idefine, 0)
-                            icat = ""
-                            idefine = ""
-                            ipar_key = ""
+                                iblock_id, ilabel, igenus_name, 0)
+                            ilabel = ""
+                            igenus_name = ""
+                            iblock_id = ""
                         End If
                     Next
                 End If
             End If
             If iYoungAndroidUuidMap = True Then
                 ' Map entries whose uuid is "0" are left out of the second returned text.
-                If Not iname.Contains("uuid=""0""") Then
-                    mblock_file(2) = mblock_file(2) & iname & Chr(13) & Chr(10)
+                If Not iinput_line.Contains("uuid=""0""") Then
+                    mblock_file(2) = mblock_file(2) & iinput_line & vbCrLf
                 End If
             End If
-            If iname = "<PageBlocks>" Then
+            If iinput_line = "<PageBlocks>" Then
                 ipage_block = True
             End If
-            If iname = "</Pages><YoungAndroidMaps><YoungAndroidUuidMap>" Then
+            If iinput_line = "</Pages><YoungAndroidMaps><YoungAndroidUuidMap>" Then
                 iYoungAndroidUuidMap = True
             End If
         Loop
@@ -356,7 +356,7 @@ Partial Public Class FRM_AI_merger
         Dim mcode_file As String = ""
         Dim iinput_line As String = ""
         ' Starts as True, so a NAME title met before any definition block is also recorded.
-        Dim icat_found As Boolean = True
+        Dim idefinition_found As Boolean = True
         Dim iname As String = ""
         FileOpen(1, mfilename, OpenMode.Input) ' Open file for input.
         Do While Not EOF(1)
@@ -386,10 +386,10 @@ Partial Public Class FRM_AI_merger
             If iinput_line.Contains("<block type=""global_declaration") Or
                 iinput_line.Contains("<block type=""procedures_defnoreturn") Or
                 iinput_line.Contains("<block type=""procedures_defreturn") Then
-                icat_found = True
+                idefinition_found = True
             End If
 
-            If icat_found = True Then
+            If idefinition_found = True Then
                 If iinput_line.Contains("<title name=""NAME"">") Then
                     iname = Trim(iinput_line)
                     iname = Replace(iname, "<title name=""NAME"">", "")
@@ -399,10 +399,10 @@ Partial Public Class FRM_AI_merger
 
                     PROC_TBL_screen_components_Add_record(msource_name, mscreen_name, 0, 0, iname, "", 1)
 
-                    icat_found = False
+                    idefinition_found = False
                 End If
             End If
-            mcode_file = mcode_file & iinput_line & Chr(13) & Chr(10)
+            mcode_file = mcode_file & iinput_line & vbCrLf
         Loop
         FileClose(1) ' Close file.
         ' The xml wrapper is removed so the code can be placed inside another document.

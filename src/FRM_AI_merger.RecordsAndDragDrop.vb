@@ -202,7 +202,7 @@ Partial Public Class FRM_AI_merger
         ' The imported tree is never a drop target here, so it gets no destination highlighting.
         If tvw.Name = TREEVIEW_imported_projects.Name Then Exit Sub
 
-        Dim treeViewPoint As Point = CType(sender, TreeView).PointToClient(New Point(e.X, e.Y))
+        Dim treeViewPoint As Point = tvw.PointToClient(New Point(e.X, e.Y))
         Dim destinationNode As TreeNode = tvw.GetNodeAt(treeViewPoint)
         If Not destinationNode Is Nothing Then
             ' Hovering over a screen selects its project, so a drop always lands at project level.

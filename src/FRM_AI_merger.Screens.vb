@@ -1,5 +1,4 @@
 Imports System.Deployment.Application
-Imports Ionic.Zip
 Imports System.Text.RegularExpressions
 Imports System.IO
 Partial Public Class FRM_AI_merger
@@ -22,10 +21,10 @@ Partial Public Class FRM_AI_merger
         ' The embedded database is copied out only when the file is missing, so existing imports
         ' are kept.
         If Not File.Exists(mapp_database) Then
-            Dim outf As MemoryStream = New MemoryStream(My.Resources.AI_Source_database)
-            Dim inf As FileStream = File.OpenWrite(mapp_database)
-            outf.WriteTo(inf)
-            inf.Close()
+            Dim inf As MemoryStream = New MemoryStream(My.Resources.AI_Source_database)
+            Dim outf As FileStream = File.OpenWrite(mapp_database)
+            inf.WriteTo(outf)
+            outf.Close()
         End If
 
         PROC_refresh_TREEVIEW_imported_projects()

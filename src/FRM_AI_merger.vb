@@ -1,5 +1,3 @@
-Imports Microsoft.VisualBasic.FileIO
-Imports Ionic.Zip
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FRM_AI_merger
     Inherits System.Windows.Forms.Form
@@ -36,7 +34,6 @@ Partial Public Class FRM_AI_merger
     Friend WithEvents BTN_mit_app_inventor2_link As System.Windows.Forms.Button
 
     Private mscreen_index As Int32 'used to determine which screen is targeted when searching for blocks
-    Private mtreeview As TreeView, mtreeviewnode As TreeNode
     ''' <summary>
     ''' Declared without a type, so this field is Object. Field initializers run in declaration
     ''' order, so this field must stay above mapp_database and con, which build on its value when
